@@ -7,57 +7,13 @@ Imports System.Web.UI.HtmlControls
 Namespace ASP
 Partial Public Class emr_drugscheduleapproval_aspx
     Inherits Global.EMR_DrugScheduleApproval
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
     Private Shared __stringResource As Object
 
     Private Shared __fileDependencies As Object
-
-    '''<summary>
-    '''ScriptManager1 control.
-    '''</summary>
-    Protected WithEvents ScriptManager1 As Global.System.Web.UI.ScriptManager
-
-    '''<summary>
-    '''hdnDoCode control.
-    '''</summary>
-    Protected WithEvents hdnDoCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hdnIpNo control.
-    '''</summary>
-    Protected WithEvents hdnIpNo As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hdnPatientNo control.
-    '''</summary>
-    Protected WithEvents hdnPatientNo As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hdnfreqType control.
-    '''</summary>
-    Protected WithEvents hdnfreqType As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hdnListDisplay control.
-    '''</summary>
-    Protected WithEvents hdnListDisplay As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''rptPendingList control.
-    '''</summary>
-    Protected WithEvents rptPendingList As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''lblid control.
-    '''</summary>
-    Protected WithEvents lblid As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''lblname control.
-    '''</summary>
-    Protected WithEvents lblname As Global.System.Web.UI.HtmlControls.HtmlGenericControl
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Public Sub New()
