@@ -20,7 +20,7 @@ database() {
   local ver; ver=$(ls /usr/lib/postgresql | sort -n | tail -1)
   pg_ctlcluster "$ver" main status >/dev/null 2>&1 || pg_ctlcluster "$ver" main start
   su postgres -c "psql -q -v ON_ERROR_STOP=1" <<'SQL'
-DROP DATABASE IF EXISTS emr;
+DROP DATABASE IF EXISTS emr WITH (FORCE);
 DROP ROLE IF EXISTS emr;
 CREATE ROLE emr LOGIN PASSWORD 'emr';
 CREATE DATABASE emr OWNER emr;
@@ -57,12 +57,16 @@ http {
 CONF
   mkdir -p "$state/tmp"
   nginx -c "$state/nginx.conf"
-  for _ in $(seq 60); do curl -s -o /dev/null "http://127.0.0.1:$port/" && break; sleep 1; done
+  for _ in $(seq 60); do
+    case $(curl -s -o /dev/null -w '%{http_code}' "http://127.0.0.1:$port/Login.aspx") in 000|502) sleep 1 ;; *) break ;; esac
+  done
 }
 
 start() {
   install
+  (cd src && npm ci --no-audit --no-fund --silent)
   dotnet build src/App.vbproj -nologo -v q
+  dotnet build stubs/Login/Login.vbproj -nologo -v q
   database
   serve
   echo "Pharmacist (verification): http://127.0.0.1:$port/EMR/DrugScheduleApproval.aspx?Module=PB&DoCode=D001&UserCode=PH01&HoCode=H01"

@@ -253,7 +253,7 @@ Partial Class EMR_DrugScheduleApproval
                             Dgen.RunScript(Me, "ShowError('Warning','Entry already added');", False)
                             CType(Cntrl.FindControl("txt_FooterMedName"), System.Web.UI.HtmlControls.HtmlInputText).Focus()
                             DT_Temp.Clear()
-                            Dgen.RunScript(Me, "ResetRepeater()", False)
+                            Dgen.RunScript(Me, "ResetRepeaters()", False)
                             Exit Sub
                         End If
                     End If
