@@ -29,7 +29,7 @@ Partial Class EMR_DrugScheduleApproval
                 GenFun.RunScript(Me, "$('.ClsApproval').hide();$('.ClsVerify').show();$('#BtnSchApprove').val('Verify');", False)
                 GenFun.RunScript(Me, "$('#divMainhead').html('Brought Drug Verification Request');", True)
             Else
-                GenFun.RunScript(Me, "$('.ClsApproval').show();$('.ClsVerify').hide();$('#divMainhead').html('Brought Drug Approval Request');", False)
+                GenFun.RunScript(Me, "$('.ClsApproval').show();$('.ClsVerify').hide();$('#divMainhead').html('Brought Drug Approval Request');", True)
             End If
         Catch Ex As Exception
             GenFun.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & Ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), Ex, "", "")

@@ -96,8 +96,20 @@ function addInsulDropTime(table, time) {
     table.find('td.InsulDropNo').each(function (i) { $(this).text(i + 1); });
 }
 
+// Mono's HtmlSelect drops its parsed options when the footer is data bound: the footer's selects get
+// them again here, set to the edited row's values.
+function restoreOptions(id, rowId, options) {
+    var select = footer(id);
+    if (!select.length || select.find('option').length) return;
+    $.each(options, function (value, text) { select.append($('<option />').val(value).text(text)); });
+    var row = field('#tblDrugSchedule', 'hdnItemId').filter(function () { return this.value === footer('hdn_FooterItemSlno').val(); }).closest('tr');
+    select.val(field(row, rowId).val() || select.find('option').eq(0).val());
+}
+
 // Attaches the rows' behaviour; the rows are new after each partial postback.
 function ResetRepeaters() {
+    restoreOptions('cmdPeriodType', 'hdnPeriodType', { H: 'Hours', D: 'Days', W: 'Weeks', M: 'Months' });
+    restoreOptions('sel_FooterStatus', 'hdnStatus', { 'Continue': 'Continue', 'Stop': 'Stop', 'Stop After Course': 'Stop After Course' });
     var verification = pageModule() === 'PB';
     $('.ClsVerify').toggle(verification);
     $('.ClsApproval').toggle(!verification);
