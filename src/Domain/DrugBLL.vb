@@ -75,23 +75,24 @@ Namespace Cylaza.Mediware.CAS.Domain
             Try
                 Using Con As NpgsqlConnection = Connect(), Tran As NpgsqlTransaction = Con.BeginTransaction()
                     For Each Item As DrugScheduleItem In Master.DrugItem
+                        Dim PdcSlno As Integer = CInt(Item.PDC_SLNO)
                         Execute(Con, "UPDATE brought_drug SET generic_code = @p1, med_code = @p2, med_categ = @p3, med_strength = @p4, " &
                             "qty_uom_code = COALESCE(@p5, qty_uom_code), freq_code = NULLIF(@p6, ''), freq_text = @p7, freq_ds_code = @p8, " &
                             "dose_times = @p9, route_code = @p10, dose_time = @p11, remarks = @p12, remarks_code = @p13, qty = @p14, " &
                             "period = @p15, period_type = @p16, total = @p17, status = @p18, mark = @p19, external = @p20, " &
                             "once_only = @p21, item_cancel = @p22 WHERE pdc_slno = @p0",
-                            CInt(Item.PDC_SLNO), Item.GenCode, Item.ItemCode, Item.MedCateg, Item.MedStrength, Item.MedUomCode,
+                            PdcSlno, Item.GenCode, Item.ItemCode, Item.MedCateg, Item.MedStrength, Item.MedUomCode,
                             Item.FreqCode, Item.DosageDesc, Item.DosageMastDSCode, DoseTimesJson(Item.FreqTime), Item.RouteCode,
                             Item.ScheduleTime.ToString("hh:mm tt", CultureInfo.InvariantCulture), Item.Remarks, Item.RemarksCode,
                             Item.Qty, Item.Period, Item.PeriodType, Item.TotalToGive, Item.PresStatus, Item.DrugMarked,
                             Item.ExtrnMed, Item.OnceOnly, Item.Itemcancel)
                         If Master.DrugScheduleVerify = "Y" Then
                             Execute(Con, "UPDATE brought_drug SET verify = @p1, reject = @p2, reject_remarks = @p3, verified_by = @p4 " &
-                                "WHERE pdc_slno = @p0", CInt(Item.PDC_SLNO), Item.verified, Item.Reject = "Y", Item.RejectRemarks, Master.US_CODE)
+                                "WHERE pdc_slno = @p0", PdcSlno, Item.verified, Item.Reject = "Y", Item.RejectRemarks, Master.US_CODE)
                         End If
                         If Master.DrugScheduleApprove = "Y" Then
                             Execute(Con, "UPDATE brought_drug SET approved = 'Y', approved_by = @p1 WHERE pdc_slno = @p0",
-                                CInt(Item.PDC_SLNO), Master.US_CODE)
+                                PdcSlno, Master.US_CODE)
                         End If
                     Next
                     Dim Scheduled As List(Of DrugScheduleItem) = Master.DrugItem.Where(Function(i) i.verified = "Y" AndAlso i.Reject <> "Y" AndAlso i.Itemcancel <> "C").ToList()

@@ -93,6 +93,10 @@ function addInsulDropTime(table, time) {
     row.find('input').val(time);
     var last = table.find('tr.InsulDropNew');
     if (last.length) last.before(row); else table.append(row);
+    renumberInsulDropTimes(table);
+}
+
+function renumberInsulDropTimes(table) {
     table.find('td.InsulDropNo').each(function (i) { $(this).text(i + 1); });
 }
 
@@ -164,7 +168,7 @@ $(function () {
     $('#divInsulDropTimes').on('click', '.InsulDropDelete', function () {
         var table = $(this).closest('table');
         $(this).closest('tr').remove();
-        table.find('td.InsulDropNo').each(function (i) { $(this).text(i + 1); });
+        renumberInsulDropTimes(table);
     });
     $('#divInsulDropTimes').on('click', '#imgInsulDropAdd', function () {
         var time = normalTime($('#txtInsulDropNewTime').val());
