@@ -561,9 +561,7 @@ Partial Class EMR_DrugScheduleApproval
                                     Rptr_DrugSchedule.DataSource = DtList.Select("Verify='Y' or reject='True'", "")
                                     Rptr_DrugSchedule.DataBind()
                                 End If
-                                If DtList.Select("Verify='Y'", "").Length = 0 Then
-                                    BtnSchApprove.Enabled = False
-                                End If
+                                BtnSchApprove.Enabled = DtList.Select("Verify='Y'", "").Length > 0
                             Else
                                 If DtList.Select("Verify='N' and reject='False'", "").Length > 0 Then
                                     Rptr_DrugSchedule.DataSource = DtList.Select("Verify='N' and reject='False'", "")

@@ -87,8 +87,9 @@ Namespace Cylaza.Mediware.CAS.Domain
                             Item.Qty, Item.Period, Item.PeriodType, Item.TotalToGive, Item.PresStatus, Item.DrugMarked,
                             Item.ExtrnMed, Item.OnceOnly, Item.Itemcancel)
                         If Master.DrugScheduleVerify = "Y" Then
+                            ' The page doubles the reason's quotes for SQL built as text; bound as a parameter, it is made single again.
                             Execute(Con, "UPDATE brought_drug SET verify = @p1, reject = @p2, reject_remarks = @p3, verified_by = @p4 " &
-                                "WHERE pdc_slno = @p0", PdcSlno, Item.verified, Item.Reject = "Y", Item.RejectRemarks, Master.US_CODE)
+                                "WHERE pdc_slno = @p0", PdcSlno, Item.verified, Item.Reject = "Y", Item.RejectRemarks.Replace("''", "'"), Master.US_CODE)
                         End If
                         If Master.DrugScheduleApprove = "Y" Then
                             Execute(Con, "UPDATE brought_drug SET approved = 'Y', approved_by = @p1 WHERE pdc_slno = @p0",

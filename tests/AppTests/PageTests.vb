@@ -50,12 +50,14 @@ Public Class PageTests
 
     <Fact>
     Public Sub DoctorSeesCheckedDrugsAndApprovesOnlyVerifiedOnes()
-        OpenAsDoctor("D002", "IP1003")
-        Assert.Equal({"M07"}, Web.FieldValues("hdnMedCode"))
-        Assert.DoesNotMatch("<input[^>]*BtnSchApprove[^>]*disabled", Web.Page)
-        Database.Execute("UPDATE brought_drug SET verify = 'N', reject = true WHERE med_code = 'M07'")
-        OpenAsDoctor("D002", "IP1003")
+        Database.Execute("UPDATE brought_drug SET reject = true WHERE med_code = 'M01'")
+        OpenAsDoctor("D001", "IP1001")
+        Assert.Equal({"M01"}, Web.FieldValues("hdnMedCode"))
         Assert.Matches("<input[^>]*BtnSchApprove[^>]*disabled", Web.Page)
+        ' Cancel closes the dialog in the browser; the next patient opens in the same page's life.
+        Web.Click("ImgEditApproval", "hidIpno", "IP1002", Form("hdnListDisplay", "N"))
+        Assert.Contains("M03", Web.FieldValues("hdnMedCode"))
+        Assert.DoesNotMatch("<input[^>]*BtnSchApprove[^>]*disabled", Web.Page)
     End Sub
 
     <Fact>
@@ -114,9 +116,9 @@ Public Class PageTests
         Web.Post(Form("__EVENTTARGET", "BtnSchApprove"))
         Assert.Contains("ShowError('Warning','Select any item for Reject/Verify')", Web.Page)
         Web.Post(Form("__EVENTTARGET", "BtnSchApprove", Web.Control("hdnVerify", "hdnMedCode", "M01"), "on",
-            Web.Control("hdnReject", "hdnMedCode", "M02"), "on", Web.Control("hdnRejectRemarks", "hdnMedCode", "M02"), "Strip damaged"))
+            Web.Control("hdnReject", "hdnMedCode", "M02"), "on", Web.Control("hdnRejectRemarks", "hdnMedCode", "M02"), "Expired, patient's own strip"))
         Assert.Contains("ShowError('Info','Drug Verified')", Web.Page)
-        Assert.Equal("M01:Y:false:|M02:N:true:Strip damaged", Database.Execute("SELECT string_agg(med_code || ':' || verify || ':' || " &
+        Assert.Equal("M01:Y:false:|M02:N:true:Expired, patient's own strip", Database.Execute("SELECT string_agg(med_code || ':' || verify || ':' || " &
             "reject || ':' || reject_remarks, '|' ORDER BY med_code) FROM brought_drug WHERE ip_no = 'IP1001'"))
     End Sub
 
