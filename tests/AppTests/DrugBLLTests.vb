@@ -76,7 +76,7 @@ Public Class DrugBLLTests
         Dim Cancelled As DrugScheduleItem = ItemOf(Dt.Rows(2), "Y", "N")
         Cancelled.Itemcancel = "C"
         Assert.True(Bll.InsertDrugScheduling(Master("IP1002", "WE", ItemOf(Dt.Rows(0), "Y", "N"), ItemOf(Dt.Rows(1), "N", "Y"), Cancelled), "N"))
-        Assert.Equal("M03", Database.Execute("SELECT string_agg(item_code || '@' || dose_times::text, ',') FROM drug_schedule_item").ToString().Split("@"c)(0))
+        Assert.Equal("M03", Database.Execute("SELECT string_agg(item_code, ',' ORDER BY item_code) FROM drug_schedule_item"))
         Assert.Equal("{08:00:00}", Database.Execute("SELECT dose_times::text FROM drug_schedule_item"))
         Assert.Equal(1L, Database.Execute("SELECT count(*) FROM drug_schedule WHERE ip_no = 'IP1002' AND us_code = 'U1'"))
         Assert.Equal("C", Database.Execute("SELECT item_cancel FROM brought_drug WHERE med_code = 'M06'"))
