@@ -12,12 +12,6 @@ Partial Class EMR_DrugScheduleApproval
             If Not IsPostBack Then
                 If Request("Module") = "PB" Then
                     hdnDoCode.Value = Request("DoCode")
-                    If Len(Session("UserCode")) <= 0 Then
-                        Session("UserCode") = Request("UserCode")
-                    End If
-                    If Len(Session("HoCode")) <= 0 Then
-                        Session("HoCode") = Request("HoCode")
-                    End If
                 Else
                     hdnDoCode.Value = Session("DoCode")
                 End If
@@ -153,7 +147,7 @@ Partial Class EMR_DrugScheduleApproval
                         Dgen.RunScript(Me, "ResetRepeaters()", False)
                         Exit Sub
                     End If
-                    If Not CDbl(CType(Cntrl.FindControl("txt_FooterDay"), System.Web.UI.HtmlControls.HtmlInputText).Value) > 0 Then
+                    If Not Val(CType(Cntrl.FindControl("txt_FooterDay"), System.Web.UI.HtmlControls.HtmlInputText).Value) > 0 Then
                         Dgen.RunScript(Me, "ShowError('Warning','Period must be greater than Zero');", False)
                         GenFun.RunScript(Me, "$('#trFooterSchedule').show();", False)
                         CType(Cntrl.FindControl("txt_FooterDay"), System.Web.UI.HtmlControls.HtmlInputText).Focus()
@@ -234,7 +228,7 @@ Partial Class EMR_DrugScheduleApproval
                         DR_Temp("Reject") = CType(Rptr.Items(cnt).FindControl("hdnReject"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked
                         DR_Temp("RejectRemarks") = CType(Rptr.Items(cnt).FindControl("hdnRejectRemarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                         DR_Temp("Verify") = IIf(CType(Rptr.Items(cnt).FindControl("hdnVerify"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked = True, "Y", "N")
-                        maxItemSlno = CInt(DR_Temp("ItemSlno"))
+                        maxItemSlno = Math.Max(maxItemSlno, CInt(DR_Temp("ItemSlno")))
                         DT_Temp.Rows.Add(DR_Temp)
                     Next
                     Rptr = Nothing
@@ -244,7 +238,7 @@ Partial Class EMR_DrugScheduleApproval
                     If DT_Temp.Select("ItemSlno='" & CType(Cntrl.FindControl("hdn_FooterItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count <> 0 Then
                         DR_Temp = DT_Temp.Select("ItemSlno='" & CType(Cntrl.FindControl("hdn_FooterItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "'").FirstOrDefault()
                     Else
-                        If DT_Temp.Select("MedCode='" & CType(Cntrl.FindControl("hdn_FooterMedCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND GenericCode='" & CType(Cntrl.FindControl("hdn_FooterGenericCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0 Then
+                        If DT_Temp.Select("MedCode='" & CType(Cntrl.FindControl("hdn_FooterMedCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND GenericCode='" & CType(Cntrl.FindControl("hdn_FooterGenericCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND ItemCancel<>'C'").Count = 0 Then
                             DR_Temp = DT_Temp.NewRow
                             slno += 1
                             DR_Temp("SlNo") = slno
@@ -289,7 +283,7 @@ Partial Class EMR_DrugScheduleApproval
                     DR_Temp("Reject") = CType(Cntrl.FindControl("chk_FooterReject"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked
                     DR_Temp("RejectRemarks") = CType(Cntrl.FindControl("hdnfootRejectRemarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     DR_Temp("Verify") = CType(Cntrl.FindControl("hdnfootVerify"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
-                    If DT_Temp.Select("MedCode='" & CType(Cntrl.FindControl("hdn_FooterMedCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND GenericCode='" & CType(Cntrl.FindControl("hdn_FooterGenericCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0 Then
+                    If DT_Temp.Select("MedCode='" & CType(Cntrl.FindControl("hdn_FooterMedCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND GenericCode='" & CType(Cntrl.FindControl("hdn_FooterGenericCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value & "' AND ItemCancel<>'C'").Count = 0 Then
                         DT_Temp.Rows.Add(DR_Temp)
                     End If
                     Cntrl = Nothing
@@ -341,7 +335,7 @@ Partial Class EMR_DrugScheduleApproval
                             CType(Cntrl.FindControl("chk_FooterOneTime"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked = CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnOnceOnly"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             CType(Cntrl.FindControl("hdnfootPdcSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnPdcSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             CType(Cntrl.FindControl("chk_FooterReject"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked = CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnReject"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked
-                            CType(Cntrl.FindControl("hdnfootRejectRemarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnRejectremarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            CType(Cntrl.FindControl("hdnfootRejectRemarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnRejectRemarks"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             CType(Cntrl.FindControl("hdnfootVerify"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = IIf(CType(Rptr_DrugSchedule.Items(cnt).FindControl("hdnVerify"), System.Web.UI.HtmlControls.HtmlInputCheckBox).Checked = True, "Y", "N")
                             Cntrl = Nothing
                         End If
@@ -507,8 +501,8 @@ Partial Class EMR_DrugScheduleApproval
                                     Else
                                         drDosageTimeSplit("FreqTime") = PresTime
                                     End If
-                                    ListString.Add(PresTime)
                                 End If
+                                ListString.Add(drDosageTimeSplit("FreqTime"))
                                 freqSlNo += 1
                                 DtDosageTimeSplit.Rows.Add(drDosageTimeSplit)
                             End While
@@ -569,8 +563,8 @@ Partial Class EMR_DrugScheduleApproval
                                 End If
                             End If
                             RunScript("ShowDialog();", False)
-                            lblid.InnerHtml = Ar(3)
-                            lblname.InnerHtml = Ar(1)
+                            lblid.InnerText = Ar(3)
+                            lblname.InnerText = Ar(1)
                             hdnPatientNo.Value = Ar(3)
                             hdnDoCode.Value = Ar(2)
                             hdnIpNo.Value = Ar(0)
@@ -621,7 +615,7 @@ Partial Class EMR_DrugScheduleApproval
                     If CType(Rptr.Items(cnt).FindControl("hdnUomCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value <> "" Then
                         objDrugScheduleItem.MedUomCode = CType(Rptr.Items(cnt).FindControl("hdnUomCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     End If
-                    objDrugScheduleItem.Freqtext = CType(Rptr.Items(cnt).FindControl("hdnMedCateg"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                    objDrugScheduleItem.Freqtext = CType(Rptr.Items(cnt).FindControl("hdnDosage"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     objDrugScheduleItem.FreqCode = CType(Rptr.Items(cnt).FindControl("hdnDosageCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     If Not String.IsNullOrEmpty(CType(Rptr.Items(cnt).FindControl("hdnDosageTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) Then
 
@@ -663,7 +657,7 @@ Partial Class EMR_DrugScheduleApproval
                     ElseIf objDrugScheduleItem.PeriodType = "M" Then
                         PeriodNoDays = 30
                     End If
-                    objDrugScheduleItem.DaysToGive = CInt(objDrugScheduleItem.Period * PeriodNoDays)
+                    objDrugScheduleItem.DaysToGive = CInt(IIf(objDrugScheduleItem.PeriodType = "H", Math.Ceiling(objDrugScheduleItem.Period / 24), objDrugScheduleItem.Period * PeriodNoDays))
 
                     objDrugScheduleItem.TotalToGive = Val(CType(Rptr.Items(cnt).FindControl("hdnTotal"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                     objDrugScheduleItem.PresStatus = CType(Rptr.Items(cnt).FindControl("hdnStatus"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -709,6 +703,7 @@ Partial Class EMR_DrugScheduleApproval
 
         Catch ex As Exception
             General.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
+            General.RunScript(Me, "ShowError('Error','Error While Approve')", False)
             Return False
         End Try
     End Function

@@ -224,7 +224,7 @@ Partial Public Class emr_drugscheduleapproval_aspx
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Container = CType(target.BindingContainer, RepeaterItem)
         target.SetDataBoundString(0, Convert.ToString(Container.DataItem("pt_no"), Global.System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, Convert.ToString(Container.DataItem("Patname"), Global.System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("Patname"), Global.System.Globalization.CultureInfo.CurrentCulture)))
         target.SetDataBoundString(2, Convert.ToString(Container.DataItem("PtAge"), Global.System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 

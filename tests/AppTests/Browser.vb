@@ -15,8 +15,8 @@ Public Class Browser
     End Function
 
     ' Signs in through the sign-in form that the page sent the browser to.
-    Public Sub SignIn(ByVal DoCode As String)
-        Post(New Dictionary(Of String, String) From {{"UserCode", "DR01"}, {"DoCode", DoCode}, {"HoCode", "H01"}})
+    Public Sub SignIn(ByVal DoCode As String, Optional ByVal UserCode As String = "DR01")
+        Post(New Dictionary(Of String, String) From {{"UserCode", UserCode}, {"DoCode", DoCode}, {"HoCode", "H01"}})
     End Sub
 
     ' The form's fields as the browser posts them; with Posted False, the disabled ones too.

@@ -30,13 +30,18 @@ Public Class PageTests
 
     <Fact>
     Public Sub PharmacistListsPendingPatientsAndTheirUncheckedDrugs()
+        Database.Execute("UPDATE patient SET pt_name = 'Rao <2nd twin>' WHERE pt_no = (SELECT pt_no FROM admission WHERE ip_no = 'IP1003')")
         Web.Open(Pharmacist)
+        Assert.Contains("/Login.aspx", Web.Url)
+        Web.SignIn("D001", "PH01")
         Assert.Contains("$('#divMainhead').html('Brought Drug Verification Request')", Web.Page)
         Assert.Contains("$('#BtnSchApprove').val('Verify')", Web.Page)
         Assert.Equal({"IP1001", "IP1003"}, Web.FieldValues("hidIpno"))
+        Assert.Contains("Rao &lt;2nd twin&gt;", Web.Page)
         Web.Click("ImgEditApproval", "hidIpno", "IP1003")
         Assert.Equal({"M05"}, Web.FieldValues("hdnMedCode"))
         Assert.Contains("ShowDialog();", Web.Page)
+        Assert.DoesNotContain("Rao <2nd twin>", Web.Page)
     End Sub
 
     <Fact>
@@ -72,6 +77,10 @@ Public Class PageTests
         Web.Click("ExtrFoodBtnEdit", "hdnMedCode", "M03")
         Web.Click("ExtrFoodBtnAdd", Changes:=Form(Footer("txt_FooterDay"), ""))
         Assert.Contains("ShowError('Warning','Period cannot be blank')", Web.Page)
+        ' A drug that the medicine search put into the footer is added with a number of its own.
+        Web.Click("ExtrFoodBtnEdit", "hdnMedCode", "M03")
+        Web.Click("ExtrFoodBtnAdd", Changes:=Form(Footer("hdn_FooterItemSlno"), "", Footer("hdn_FooterMedCode"), "M08", Footer("hdn_FooterGenericCode"), "G08"))
+        Assert.Equal(4, Web.FieldValues("hdnItemId").Distinct().Count())
     End Sub
 
     <Fact>
@@ -97,6 +106,9 @@ Public Class PageTests
         Assert.Equal({"[""07:00 AM"",""03:00 PM"",""11:00 PM""]"}, Web.FieldValues("hdn_FooterDoseTime"))
         Web.Click("ImagebtnAdd", Changes:=Form(Web.Control("txtFreqTime", "hdnFreqId", "2"), "10:30 PM"))
         Assert.Equal({"[""07:00 AM"",""03:00 PM"",""10:30 PM""]"}, Web.FieldValues("hdn_FooterDoseTime"))
+        Web.Click("ImageButton2")
+        Assert.Equal({"07:00 AM", "03:00 PM", "10:30 PM"}, Web.FieldValues("txtFreqTime"))
+        Assert.Equal({"[""07:00 AM"",""03:00 PM"",""10:30 PM""]"}, Web.FieldValues("hdn_FooterDoseTime"))
     End Sub
 
     <Fact>
@@ -112,6 +124,7 @@ Public Class PageTests
     <Fact>
     Public Sub VerifyRecordsVerifiedAndRejectedDrugsOrWarnsWhenNoneIsTicked()
         Web.Open(Pharmacist)
+        Web.SignIn("D001", "PH01")
         Web.Click("ImgEditApproval", "hidIpno", "IP1001")
         Web.Post(Form("__EVENTTARGET", "BtnSchApprove"))
         Assert.Contains("ShowError('Warning','Select any item for Reject/Verify')", Web.Page)
@@ -124,10 +137,11 @@ Public Class PageTests
 
     <Fact>
     Public Sub ApproveSchedulesTheVerifiedDrugs()
+        Database.Execute("UPDATE brought_drug SET period = 36, period_type = 'H' WHERE med_code = 'M03'")
         OpenAsDoctor("D001", "IP1002")
         Web.Post(Form("__EVENTTARGET", "BtnSchApprove"))
         Assert.Contains("ShowError('Info','Drug Approved')", Web.Page)
-        Assert.Equal("M03,M06", Database.Execute("SELECT string_agg(item_code, ',' ORDER BY item_code) FROM drug_schedule_item"))
+        Assert.Equal("M03:2,M06:7", Database.Execute("SELECT string_agg(item_code || ':' || days_to_give, ',' ORDER BY item_code) FROM drug_schedule_item"))
     End Sub
 
 End Class
