@@ -13,7 +13,6 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control107() As HtmlInputText
-            Dim result As HtmlInputText
             Dim ctrl As New HtmlInputText()
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
             ctrl.ID = "txt_FooterDay"
@@ -26,8 +25,7 @@ Namespace ASP
             ' The browser drops the keystroke whenever numDotOnly returns false, so which keys are
             ' accepted is decided by that script function.
             CType(ctrl, IAttributeAccessor).SetAttribute("onkeypress", "return numDotOnly(event);")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -36,45 +34,37 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control109() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "H"
             item.Text = "Hours"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control110() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             ' Days is preselected when the footer first renders. Without this, the browser would
             ' select Hours, the first option.
             item.Selected = True
             item.Value = "D"
             item.Text = "Days"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control111() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "W"
             item.Text = "Weeks"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control112() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "M"
             item.Text = "Months"
-            result = item
-            Return result
+            Return item
         End Function
 
         ''' <summary>
@@ -83,7 +73,6 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control108() As HtmlSelect
-            Dim result As HtmlSelect
             Dim ctrl As New HtmlSelect()
             ctrl.ID = "cmdPeriodType"
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 86px;")
@@ -97,8 +86,7 @@ Namespace ASP
             parser.AddParsedSubObject(weeksItem)
             monthsItem = __BuildControl__control112()
             parser.AddParsedSubObject(monthsItem)
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -107,7 +95,6 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control106() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As New HtmlTableCell("td")
             cell.TemplateControl = Me
             cell.ID = "tdFooterPeriod"
@@ -121,13 +108,11 @@ Namespace ASP
             periodSelect = __BuildControl__control108()
             parser.AddParsedSubObject(periodSelect)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control113() As HtmlInputText
-            Dim result As HtmlInputText
             Dim ctrl As New HtmlInputText()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -137,8 +122,7 @@ Namespace ASP
             ctrl.Disabled = True
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;" & vbCrLf & "                                                    padding-left: 1px;")
             CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "11")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -147,32 +131,26 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control115() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "Continue"
             item.Text = "Continue"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control116() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "Stop"
             item.Text = "Stop"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control117() As ListItem
-            Dim result As ListItem
             Dim item As New ListItem()
             item.Value = "Stop After Course"
             item.Text = "Stop After Course"
-            result = item
-            Return result
+            Return item
         End Function
 
         ''' <summary>
@@ -181,7 +159,6 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control114() As HtmlSelect
-            Dim result As HtmlSelect
             Dim ctrl As New HtmlSelect()
             ctrl.TemplateControl = Me
             ctrl.ID = "sel_FooterStatus"
@@ -198,8 +175,7 @@ Namespace ASP
             parser.AddParsedSubObject(stopItem)
             stopAfterCourseItem = __BuildControl__control117()
             parser.AddParsedSubObject(stopAfterCourseItem)
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -208,7 +184,6 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control118() As HtmlInputCheckBox
-            Dim result As HtmlInputCheckBox
             Dim ctrl As New HtmlInputCheckBox()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
@@ -220,26 +195,22 @@ Namespace ASP
             ctrl.Checked = True
             ctrl.Disabled = True
             CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "13")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control119() As HtmlInputCheckBox
-            Dim result As HtmlInputCheckBox
             Dim ctrl As New HtmlInputCheckBox()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
             ctrl.ID = "chk_FooterExtrMed"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "")
             CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "14")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control120() As HtmlInputCheckBox
-            Dim result As HtmlInputCheckBox
             Dim ctrl As New HtmlInputCheckBox()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
@@ -251,21 +222,18 @@ Namespace ASP
             ' The box is hidden with display: none but is still part of the form. If script ticks
             ' it, its value is posted like any other checkbox.
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "display: none")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control121() As HtmlInputCheckBox
-            Dim result As HtmlInputCheckBox
             Dim ctrl As New HtmlInputCheckBox()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
             ctrl.ID = "chk_FooterReject"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "")
             CType(ctrl, IAttributeAccessor).SetAttribute("tabindex", "16")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -274,29 +242,24 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control122() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnfootRejectRemarks"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control123() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnfootVerify"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control124() As ImageButton
-            Dim result As ImageButton
             Dim ctrl As New ImageButton()
             ctrl.TemplateControl = Me
             ' The skin is applied before the properties below are set, so the explicit ImageUrl,
@@ -311,13 +274,11 @@ Namespace ASP
             ctrl.ID = "ExtrFoodBtnAdd"
             ctrl.ToolTip = "Add Item"
             ctrl.TabIndex = 17
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control125() As ImageButton
-            Dim result As ImageButton
             Dim ctrl As New ImageButton()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -330,8 +291,7 @@ Namespace ASP
             ctrl.ID = "ExtrFoodBtnClear"
             ctrl.ToolTip = "Clear"
             ctrl.TabIndex = 18
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -473,20 +433,17 @@ Namespace ASP
         ''' </summary>
         <DebuggerNonUserCode()>
         Private Function __BuildControlRptr_DrugSchedule() As Repeater
-            Dim result As Repeater
             Dim ctrl As New Repeater()
             Rptr_DrugSchedule = ctrl
             ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control14))
             ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control21))
             ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control75))
             ctrl.ID = "Rptr_DrugSchedule"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlBtnSchApprove() As Button
-            Dim result As Button
             Dim ctrl As New Button()
             BtnSchApprove = ctrl
             ctrl.ApplyStyleSheetSkin(Me)
@@ -497,13 +454,11 @@ Namespace ASP
             ' With UseSubmitBehavior off, this renders as a plain button that posts back through
             ' script. Pressing Enter in a field therefore does not trigger Approve.
             ctrl.UseSubmitBehavior = False
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
         Private Function __BuildControldivDrugSchedule() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim ctrl As New HtmlGenericControl("div")
             divDrugSchedule = ctrl
             ctrl.TemplateControl = Me
@@ -533,8 +488,7 @@ Namespace ASP
             ' Cancel is plain markup, not a server control, so the page has no field or server
             ' event for it.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <button id=""BtnSchClose"" class=""NewButton"" style="" width: 100px;"">" & vbCrLf & "                                    Cancel</button>" & vbCrLf & "                            </div>" & vbCrLf & "                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -548,7 +502,6 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control128() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
@@ -556,8 +509,7 @@ Namespace ASP
             ' The value is filled only when DataBind reaches this control. On a postback without
             ' rebinding, the field keeps the posted value instead.
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control128
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control128(sender As Object, e As EventArgs)
@@ -574,14 +526,12 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control129() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnFreqName"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control129
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control129(sender As Object, e As EventArgs)
@@ -595,14 +545,12 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control130() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnFreqTime"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control130
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control130(sender As Object, e As EventArgs)
@@ -617,7 +565,6 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control131() As DataBoundLiteralControl
-            Dim result As DataBoundLiteralControl
             ' Two static strings surround one data-bound slot. The output is string 0, then the
             ' bound value, then string 1. The bound value is set by the DataBinding handler
             ' attached below.
@@ -626,8 +573,7 @@ Namespace ASP
             ctrl.SetStaticString(0, vbCrLf & "                                            ")
             ctrl.SetStaticString(1, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 50%"">" & vbCrLf & "                                            ")
             AddHandler ctrl.DataBinding, AddressOf __DataBind__control131
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
     End Class
 End Namespace
