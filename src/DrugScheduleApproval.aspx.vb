@@ -439,16 +439,15 @@ Partial Class EMR_DrugScheduleApproval
                         DtDosageTimeSplit.Columns.Add("ItemSlno")
                         DtDosageTimeSplit.Columns.Add("ItemTime")
                         Dim drDosageTimeSplit As DataRow = DtDosageTimeSplit.NewRow
-                        Dim ListList As New List(Of DateTime)
+                        Dim TimeList As New List(Of DateTime)
                         Dim Json As JavaScriptSerializer
                         If Not String.IsNullOrEmpty(CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) Then
-                            Dim temp = CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             Json = New JavaScriptSerializer()
-                            ListList = Json.Deserialize(Of List(Of DateTime))(temp)
-                            For i = 0 To ListList.Count - 1
+                            TimeList = Json.Deserialize(Of List(Of DateTime))(CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
+                            For i = 0 To TimeList.Count - 1
                                 drDosageTimeSplit = DtDosageTimeSplit.NewRow
                                 drDosageTimeSplit("ItemSlno") = i + 1
-                                drDosageTimeSplit("ItemTime") = ListList(i).ToString("hh:mm tt", CultureInfo.InvariantCulture)
+                                drDosageTimeSplit("ItemTime") = TimeList(i).ToString("hh:mm tt", CultureInfo.InvariantCulture)
                                 DtDosageTimeSplit.Rows.Add(drDosageTimeSplit)
                             Next
                         Else
@@ -475,23 +474,22 @@ Partial Class EMR_DrugScheduleApproval
                             DtDosageTimeSplit.Clear()
                             Dim freqSlNo As Integer = 0
                             Dim drDosageTimeSplit As DataRow
-                            Dim ListList As New List(Of DateTime)
+                            Dim TimeList As New List(Of DateTime)
                             Dim Json As JavaScriptSerializer
                             Dim rqt As DateTime
                             Json = New JavaScriptSerializer()
                             If Not String.IsNullOrEmpty(CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) Then
-                                Dim temp = CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
-                                ListList = Json.Deserialize(Of List(Of DateTime))(temp)
+                                TimeList = Json.Deserialize(Of List(Of DateTime))(CType(Cnt.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             End If
 
-                            Dim PresTime As String = CType(Cnt.FindControl("txt_FooterTime"), System.Web.UI.HtmlControls.HtmlInputText).Value.ToString.ToUpper
+                            Dim PresTime As String = CType(Cnt.FindControl("txt_FooterTime"), System.Web.UI.HtmlControls.HtmlInputText).Value.ToUpper
                             Dim ListString As New ArrayList
                             While dtRepDataReader.Read
                                 drDosageTimeSplit = DtDosageTimeSplit.NewRow
                                 drDosageTimeSplit("FreqId") = freqSlNo
                                 drDosageTimeSplit("FreqName") = dtRepDataReader("FMC_DESC")
-                                If ListList.Count > 0 Then
-                                    drDosageTimeSplit("FreqTime") = ListList.Item(freqSlNo).ToString("hh:mm tt", CultureInfo.InvariantCulture)
+                                If TimeList.Count > 0 Then
+                                    drDosageTimeSplit("FreqTime") = TimeList.Item(freqSlNo).ToString("hh:mm tt", CultureInfo.InvariantCulture)
                                 Else
                                     If freqSlNo > 0 Then
                                         Dgen.ConvertToDate(DateTime.Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & " " & PresTime, rqt, "dd/MM/yyyy hh:mm tt")
@@ -516,8 +514,6 @@ Partial Class EMR_DrugScheduleApproval
                         GenFun.RunScript(Me, "FrequenctSetDiv();", True)
                         noNeedOfSuffle = True
                     End If
-                    Cnt = Nothing
-                    Cnt = Rptr_DrugSchedule.Controls(Rptr_DrugSchedule.Controls.Count - 1).Controls(0)
                     If CType(Cnt.FindControl("hdn_FooterCateg"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "I" Then
                         hdnActionState.Value = "InsulDropFreqencyTimeSet"
                         GenFun.RunScript(Me, "InsulDropFrequenctSetDiv()", False)
@@ -618,11 +614,8 @@ Partial Class EMR_DrugScheduleApproval
                     objDrugScheduleItem.Freqtext = CType(Rptr.Items(cnt).FindControl("hdnDosage"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     objDrugScheduleItem.FreqCode = CType(Rptr.Items(cnt).FindControl("hdnDosageCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                     If Not String.IsNullOrEmpty(CType(Rptr.Items(cnt).FindControl("hdnDosageTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) Then
-
-                        Dim temp = CType(Rptr.Items(cnt).FindControl("hdnDosageTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                         Dim json As New JavaScriptSerializer()
-                        Dim TimeList As List(Of DateTime) = json.Deserialize(Of List(Of DateTime))(temp)
-                        objDrugScheduleItem.FreqTime = TimeList
+                        objDrugScheduleItem.FreqTime = json.Deserialize(Of List(Of DateTime))(CType(Rptr.Items(cnt).FindControl("hdnDosageTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                     End If
                     objDrugScheduleItem.DoseQty = CInt(Val(CType(Rptr.Items(cnt).FindControl("hdnDosageQty"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
                     objDrugScheduleItem.RouteCode = CType(Rptr.Items(cnt).FindControl("hdnRouteCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -743,17 +736,14 @@ Partial Class EMR_DrugScheduleApproval
                     Dim TimeListJson As String
                     Json = New JavaScriptSerializer()
                     Dim TimeList As New ArrayList
-                    Dim Cnt As Repeater
-                    Cnt = Rptr_TimeTable
                     For i = 0 To Rptr_TimeTable.Items.Count - 1
-                        TimeList.Add(CType(Cnt.Items(i).FindControl("txtFreqTime"), System.Web.UI.HtmlControls.HtmlInputText).Value)
+                        TimeList.Add(CType(Rptr_TimeTable.Items(i).FindControl("txtFreqTime"), System.Web.UI.HtmlControls.HtmlInputText).Value)
                     Next
                     TimeListJson = Json.Serialize(TimeList)
                     Dim Cntrl As Control
                     Cntrl = Rptr_DrugSchedule.Controls(Rptr_DrugSchedule.Controls.Count - 1).Controls(0)
                     CType(Cntrl.FindControl("hdn_FooterDoseTime"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = TimeListJson
                     Cntrl = Nothing
-                    Cnt = Nothing
             End Select
             GenFun.RunScript(Me, "ShowDialog();$('#trFooterSchedule').show();SetTimePicker();", False)
         Catch ex As Exception
